@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblValPeak As System.Windows.Forms.Label
+    Friend WithEvents cbLogScale As System.Windows.Forms.CheckBox
+    Friend WithEvents cbLog_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ExportAnalysis As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrackBarLambda As System.Windows.Forms.TrackBar
+    Friend WithEvents btnOverlay2 As System.Windows.Forms.Button
+    Friend WithEvents lblOverlay1 As System.Windows.Forms.Label
+    Friend WithEvents btnOverlay1 As System.Windows.Forms.Button
+    Friend WithEvents lblOverlay2 As System.Windows.Forms.Label
+    Friend WithEvents lblOverlay3 As System.Windows.Forms.Label
+    Friend WithEvents btnOverlay3 As System.Windows.Forms.Button
+    Friend WithEvents ChartContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ChartCMZoom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChartCMFullScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn1Calculate As System.Windows.Forms.Button
+    Friend WithEvents lblIsoterm1 As System.Windows.Forms.Label
+    Friend WithEvents ExportCSVToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Data1ContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DataCMCopyAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataCMPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataCMCopySelected As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportCSV As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents SFD_PDF As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents dgvUserData As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvUserData2 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents MMFileNew2 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents Chart25 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Private WithEvents Chart23 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Private WithEvents Chart24 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Private WithEvents Chart34 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Private WithEvents Chart33 As System.Windows.Forms.DataVisualization.Charting.Chart
+End Class

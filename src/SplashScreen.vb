@@ -1,0 +1,2 @@
+Friend Class SplashScreen
+End Class
