@@ -41,7 +41,7 @@ Module HidingComputation
 
         ypx = analysis.Lambda
         Dim iter As Int32 = 1
-        If (Not init_flag) Then
+        If init_flag = 0 Then
             iter = 2
         End If
 
