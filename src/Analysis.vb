@@ -1,7 +1,6 @@
 Imports System.Text
 Imports PdfSharp
 Imports PdfSharp.Drawing
-Imports PdfSharp.Pdf
 Imports System.Drawing.Printing
 Imports System.Windows.Forms.DataVisualization.Charting
 

@@ -1,6 +1,5 @@
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Imaging
-Imports PdfSharp
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 Imports System.Drawing.Printing
@@ -19,9 +18,10 @@ Partial Public Class Form1
     ''' <summary>
     ''' Renders a chart at a fixed pixel size by moving it into a temporary off-screen panel, then
     ''' puts it back into its original parent. The parent must be a GroupBox, or the cast on the way
-    ''' back throws. The chart keeps DockStyle.Fill after it returns.
+    ''' back throws. The chart keeps DockStyle.Fill after it returns. The picture goes to PDFsharp as
+    ''' a PNG that carries the bitmap's resolution.
     ''' </summary>
-    Private Function ChartToImg(ByVal ConvChart As DataVisualization.Charting.Chart, ByVal width As Integer, ByVal height As Integer) As Bitmap
+    Private Function ChartToImg(ByVal ConvChart As DataVisualization.Charting.Chart, ByVal width As Integer, ByVal height As Integer) As XImage
         Dim PanTemp As New Panel 'to chart panel
         PanTemp.Width = width
         PanTemp.Height = height
@@ -75,7 +75,38 @@ Partial Public Class Form1
         PanTemp.Controls.Remove(ConvChart)
         CType(ParentGroupBox, GroupBox).Controls.Add(ConvChart)
 
-        Return bmpTemp
+        Return XImage.FromStream(PngWithResolution(bmpTemp))
+    End Function
+
+    ''' <summary>
+    ''' The bitmap as PNG with a pHYs chunk holding its resolution, put right after the IHDR chunk.
+    ''' libgdiplus writes PNGs without one, and PDFsharp then sizes the image at 96 dpi.
+    ''' </summary>
+    Private Shared Function PngWithResolution(ByVal bmp As Bitmap) As System.IO.MemoryStream
+        Dim png As New System.IO.MemoryStream
+        bmp.Save(png, ImageFormat.Png)
+        Dim bytes As Byte() = png.ToArray()
+        Dim BigEndian = Function(v As UInteger) New Byte() {CByte(v >> 24), CByte((v >> 16) And 255UI), CByte((v >> 8) And 255UI), CByte(v And 255UI)}
+        ' Pixels per metre in both directions, unit 1 (metre).
+        Dim ppm As UInteger = CUInt(bmp.HorizontalResolution / 0.0254)
+        Dim chunk As New List(Of Byte)(System.Text.Encoding.ASCII.GetBytes("pHYs"))
+        chunk.AddRange(BigEndian(ppm))
+        chunk.AddRange(BigEndian(ppm))
+        chunk.Add(1)
+        Dim crc As UInteger = &HFFFFFFFFUI
+        For Each b As Byte In chunk
+            crc = crc Xor b
+            For k As Integer = 1 To 8
+                crc = If((crc And 1UI) = 1UI, (crc >> 1) Xor &HEDB88320UI, crc >> 1)
+            Next
+        Next
+        chunk.InsertRange(0, BigEndian(9))
+        chunk.AddRange(BigEndian(crc Xor &HFFFFFFFFUI))
+        ' 8 bytes of signature and 25 of IHDR come first.
+        Dim result As New List(Of Byte)(bytes.Take(33))
+        result.AddRange(chunk)
+        result.AddRange(bytes.Skip(33))
+        Return New System.IO.MemoryStream(result.ToArray())
     End Function
 
     ''' <summary>
