@@ -2320,7 +2320,6 @@ Partial Class Form1
         Me.gvResultTab2.RowHeadersDefaultCellStyle = DataGridViewCellStyle25
         Me.gvResultTab2.RowHeadersVisible = False
         Me.gvResultTab2.RowTemplate.Height = 24
-        Me.gvResultTab2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullColumnSelect
         Me.gvResultTab2.Size = New System.Drawing.Size(623, 511)
         Me.gvResultTab2.TabIndex = 13
         '
@@ -2374,6 +2373,7 @@ Partial Class Form1
         Me.Column6.Name = "Column6"
         Me.Column6.ReadOnly = True
         Me.Column6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.gvResultTab2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullColumnSelect
         '
         'GroupBox4
         '
@@ -2448,7 +2448,6 @@ Partial Class Form1
         Me.gvResultTab1.RowHeadersDefaultCellStyle = DataGridViewCellStyle28
         Me.gvResultTab1.RowHeadersVisible = False
         Me.gvResultTab1.RowTemplate.Height = 24
-        Me.gvResultTab1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullColumnSelect
         Me.gvResultTab1.Size = New System.Drawing.Size(360, 234)
         Me.gvResultTab1.TabIndex = 14
         '
@@ -2477,6 +2476,7 @@ Partial Class Form1
         Me.Column3.Name = "Column3"
         Me.Column3.ReadOnly = True
         Me.Column3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.gvResultTab1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullColumnSelect
         '
         'gvResultTab11
         '
@@ -2520,7 +2520,6 @@ Partial Class Form1
         Me.gvResultTab11.RowHeadersDefaultCellStyle = DataGridViewCellStyle31
         Me.gvResultTab11.RowHeadersVisible = False
         Me.gvResultTab11.RowTemplate.Height = 24
-        Me.gvResultTab11.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullColumnSelect
         Me.gvResultTab11.Size = New System.Drawing.Size(360, 273)
         Me.gvResultTab11.TabIndex = 14
         '
@@ -2549,6 +2548,7 @@ Partial Class Form1
         Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10"
         Me.DataGridViewTextBoxColumn10.ReadOnly = True
         Me.DataGridViewTextBoxColumn10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.gvResultTab11.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullColumnSelect
         '
         'Panel6
         '
