@@ -17,11 +17,20 @@ Partial Public Class Form1
     Private WithEvents Chart2 As System.Windows.Forms.DataVisualization.Charting.Chart
     Private WithEvents Chart22 As System.Windows.Forms.DataVisualization.Charting.Chart
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Models.Init(AddressOf ModelItemClick)
         ' ReDim with 2 gives three overlay slots, indices 0 to 2.
         ReDim Overlays(2)
         B_ana = New Analysis
+        ' Created before the separator lists are bound below, whose handlers already write to it.
+        sett = New Settings
+        ChartTooltip = New ToolTip
+        About0 = String.Format("{0} {1}{2}{3}{2}{4}", My.Application.Info.Title, My.Application.Info.Version, vbCrLf,
+                               My.Application.Info.Description, My.Application.Info.Copyright)
+        ' PDFsharp looks fonts up through gdi32, which only Windows has; elsewhere DejaVu Sans serves.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+            PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFontResolver
+        End If
 
         ' Each array holds the chart title, X axis title and Y axis title, then further
         ' labels. Some charts carry extra entries for other axis or scale titles.

@@ -139,11 +139,12 @@ Partial Public Class Form1
             ' columns or Columns(5) throws.
             gvResultTab2.Columns(5).HeaderText = ""
 
-            ' Find searches nested menus too. Index 0 throws if no item with that exact name
-            ' exists. These items are enabled here and never disabled in this class.
-            MenuStrip1.Items.Find("SaveAsToolStripMenuItem", True)(0).Enabled = True
-            MenuStrip1.Items.Find("ExportCSVToolStripMenuItem", True)(0).Enabled = True
-            MenuStrip1.Items.Find("PrintToolStripMenuItem", True)(0).Enabled = True
+            ' Find looks in the File menu's items (Mono's Find doesn't search nested menus). Index 0
+            ' throws if no item with that exact name exists. These items are enabled here and never
+            ' disabled in this class.
+            MFile.DropDownItems.Find("SaveAsToolStripMenuItem", True)(0).Enabled = True
+            MFile.DropDownItems.Find("ExportCSVToolStripMenuItem", True)(0).Enabled = True
+            MFile.DropDownItems.Find("PrintToolStripMenuItem", True)(0).Enabled = True
 
 
         End If

@@ -48,11 +48,11 @@ Partial Public Class Form1
     Private Sub MainWizard_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MainWizard.SelectedIndexChanged
         ' Save and CSV export are only enabled on tab 1 while CountError is 0.
         If MainWizard.SelectedIndex = 1 And CountError = 0 Then
-            MenuStrip1.Items.Find("SaveAsToolStripMenuItem", True)(0).Enabled = True
-            MenuStrip1.Items.Find("ExportCSVToolStripMenuItem", True)(0).Enabled = True
+            MFile.DropDownItems.Find("SaveAsToolStripMenuItem", True)(0).Enabled = True
+            MFile.DropDownItems.Find("ExportCSVToolStripMenuItem", True)(0).Enabled = True
         Else
-            MenuStrip1.Items.Find("SaveAsToolStripMenuItem", True)(0).Enabled = False
-            MenuStrip1.Items.Find("ExportCSVToolStripMenuItem", True)(0).Enabled = False
+            MFile.DropDownItems.Find("SaveAsToolStripMenuItem", True)(0).Enabled = False
+            MFile.DropDownItems.Find("ExportCSVToolStripMenuItem", True)(0).Enabled = False
         End If
     End Sub
 
@@ -334,6 +334,23 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows the X and Y of the data point under the mouse in ChartTooltip, and hides it elsewhere.
+    ''' TipPoint keeps the last position, so a MouseMove that didn't move does nothing.
+    ''' </summary>
+    Private Sub Chart_MouseMove(sender As Object, e As MouseEventArgs) Handles Chart1.MouseMove, Chart2.MouseMove, Chart21.MouseMove, Chart22.MouseMove, Chart23.MouseMove, Chart24.MouseMove, Chart25.MouseMove, Chart31.MouseMove, Chart32.MouseMove, Chart33.MouseMove, Chart34.MouseMove
+        If e.Location = TipPoint Then Exit Sub
+        TipPoint = e.Location
+        Dim ThisChart As Chart = CType(sender, Chart)
+        Dim Hit As HitTestResult = ThisChart.HitTest(e.X, e.Y)
+        If Hit.ChartElementType = ChartElementType.DataPoint Then
+            Dim HitPoint As DataPoint = CType(Hit.Object, DataPoint)
+            ChartTooltip.Show(String.Format("X = {0:G4}, Y = {1:G4}", HitPoint.XValue, HitPoint.YValues(0)), ThisChart, e.X, e.Y - 15)
+        Else
+            ChartTooltip.Hide(ThisChart)
+        End If
+    End Sub
+
     Private Sub dgvUserData_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvUserData.UserDeletedRow
         'when del row ask to recompute
         If dgvUserData.SelectedRows.Count < 2 Then
@@ -482,7 +499,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub dgvUserData_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dgvUserData_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvUserData.KeyDown
         If e.Control And e.KeyCode = Keys.V Then
             DataCMPaste_Click(sender, e)
         End If

@@ -16,7 +16,7 @@ Public Enum SepDec
 End Enum
 
 Friend Module Utils
-    Dim ModuleRM As Resources.ResourceManager
+    Dim ModuleRM As Resources.ResourceManager = My.Resources.ResourceManager
     Const CSVFileMaxSize As Integer = 10 * 1024 * 1024 '10 MB
     Function Encrypt(ByVal PlainText As String, _
     ByVal Password As String, _
