@@ -314,6 +314,11 @@ Partial Public Class Form1
         Chart32.ChartAreas(0).AxisX.TitleFont = New Drawing.Font("Microsoft Sans Serif", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         Chart32.ChartAreas(0).AxisY.TitleFont = New Drawing.Font("Microsoft Sans Serif", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
 
+        Chart33.ChartAreas(0).AxisX.Title = GetChartDesc(Chart33.Name, ChartDescProperty.AxisXTitle)
+        Chart33.ChartAreas(0).AxisY.Title = GetChartDesc(Chart33.Name, ChartDescProperty.AxisYTitle)
+        Chart33.ChartAreas(0).AxisX.TitleFont = New Drawing.Font("Microsoft Sans Serif", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Chart33.ChartAreas(0).AxisY.TitleFont = New Drawing.Font("Microsoft Sans Serif", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+
         Chart34.ChartAreas(0).AxisX.Title = GetChartDesc(Chart34.Name, ChartDescProperty.AxisXTitle)
         Chart34.ChartAreas(0).AxisY.Title = GetChartDesc(Chart34.Name, ChartDescProperty.AxisYTitle)
         Chart34.ChartAreas(0).AxisX.TitleFont = New Drawing.Font("Microsoft Sans Serif", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
