@@ -5,7 +5,8 @@ Public Class FormSettings
     End Sub
     ''' <summary>
     ''' Settings are already applied by the combo handlers; this only persists them. A failed save
-    ''' is reported, and the dialog still hides.
+    ''' is reported, and the dialog still closes. Closing, unlike hiding, gives Mono the cue to enable
+    ''' the main window again.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
@@ -13,14 +14,14 @@ Public Class FormSettings
         Catch ex As Exception
             MessageBox.Show("Save error" + ex.Message)
         End Try
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
-    ''' Hides without reverting; any separator already chosen stays in effect, unsaved.
+    ''' Closes without reverting; any separator already chosen stays in effect, unsaved.
     ''' </summary>
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub FormSettings_Load(sender As Object, e As EventArgs) Handles Me.Load
