@@ -130,15 +130,24 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Target.IsVisible = Visible
             If Not Visible Then Return
             Target.Title.Text = Source.Title
+            ' ZedGraph turns each axis title by the angle of its own font spec.
+            Dim Angle As Single = Target.Title.FontSpec.Angle
             Target.Title.FontSpec = FontOf(Source.TitleFont, Source.TitleForeColor, PxPerPt)
+            Target.Title.FontSpec.Angle = Angle
             Target.Scale.IsVisible = Source.LabelStyle.Enabled
             Target.Scale.FontSpec = FontOf(Source.LabelStyle.Font, Source.LabelStyle.ForeColor, PxPerPt)
             Target.MajorGrid.IsVisible = Source.MajorGrid.Enabled
             Target.MajorGrid.Color = Source.MajorGrid.LineColor
             Target.Type = If(Source.IsLogarithmic, ZedGraph.AxisType.Log, ZedGraph.AxisType.Linear)
             ' A logarithmic axis can't start at or below zero; such a limit is left automatic.
-            If Not Double.IsNaN(Source.Minimum) AndAlso Not (Source.IsLogarithmic And Source.Minimum <= 0) Then Target.Scale.Min = Source.Minimum
-            If Not Double.IsNaN(Source.Maximum) AndAlso Not (Source.IsLogarithmic And Source.Maximum <= 0) Then Target.Scale.Max = Source.Maximum
+            If Not Double.IsNaN(Source.Minimum) AndAlso Not (Source.IsLogarithmic And Source.Minimum <= 0) Then
+                Target.Scale.Min = Source.Minimum
+                Target.Scale.MinAuto = False
+            End If
+            If Not Double.IsNaN(Source.Maximum) AndAlso Not (Source.IsLogarithmic And Source.Maximum <= 0) Then
+                Target.Scale.Max = Source.Maximum
+                Target.Scale.MaxAuto = False
+            End If
         End Sub
 
         Private Shared Function FontOf(ByVal aFont As Font, ByVal aColor As Color, ByVal PxPerPt As Single) As ZedGraph.FontSpec
