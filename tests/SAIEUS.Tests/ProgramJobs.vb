@@ -133,8 +133,8 @@ Public Class ProgramJobs
         Assert.Equal("N2 at 77 K, slit pores", Run(Function() Main.ButtonSolutionModel1.Text))
         Assert.True(Run(Function() Main.btnCalculate.Enabled))
 
-        ChooseModel(Main.ButtonSolutionModel1, "Select model")
-        Assert.Equal("Select model", Run(Function() Main.ButtonStartModel1.Text))
+        ChooseModel(Main.ButtonStartModel1, "Select model")
+        Assert.Equal("Select model", Run(Function() Main.ButtonSolutionModel1.Text))
         Assert.False(Run(Function() Main.btnCalculate.Enabled))
         ChooseModel(Main.ButtonStartModel1, "All models", "N2 at 77 K, slit pores")
         Assert.True(Run(Function() Main.btnCalculate.Enabled))
@@ -181,5 +181,240 @@ Public Class ProgramJobs
         Assert.Equal(250.0, B_ana.EC2)
         Run(Sub() Main.EC11.Value = 4)
         Assert.Equal(4.0, B_ana.EC11)
+    End Sub
+    <Fact>
+    Public Sub E2_ScalesFollowTheirControlsAndTabsNeedValidData()
+        Dim Chart21 As Chart = Field(Of Chart)(Main, "Chart21")
+        Run(Sub() Main.PSDMax.Value = 50)
+        Run(Sub() Main.PSDMin.Value = 2)
+        Assert.Equal({2.0, 50.0}, Run(Function() {Chart21.ChartAreas(0).AxisX.Minimum, Chart21.ChartAreas(0).AxisX.Maximum}))
+        Run(Sub() Main.cbLogScale.Checked = True)
+        Assert.True(Run(Function() Chart21.ChartAreas(0).AxisX.IsLogarithmic))
+        Assert.Equal(1.0, Run(Function() Chart21.ChartAreas(0).AxisX.Minimum))
+        Run(Sub() Main.PlotsXMax.Value = 80)
+        Run(Sub() Main.cbLog_1.Checked = True)
+        For Each Name As String In {"Chart31", "Chart32", "Chart33", "Chart34"}
+            Dim Axis As Axis = Run(Function() Field(Of Chart)(Main, Name).ChartAreas(0).AxisX)
+            Assert.Equal({1.0, 80.0}, {Axis.Minimum, Axis.Maximum})
+            Assert.True(Axis.IsLogarithmic)
+        Next
+
+        ' Leaving the Start tab after the data changed recalculates.
+        Run(Sub() Main.MainWizard.SelectedIndex = 0)
+        Run(Sub()
+                Main.dgvUserData.ClearSelection()
+                Main.dgvUserData.Rows(39).Selected = True
+                Dim Row As DataGridViewRow = Main.dgvUserData.Rows(39)
+                Raise(Main.dgvUserData, "ProcessDeleteKey", Keys.Delete)
+                Raise(Main.dgvUserData, "OnUserDeletedRow", New DataGridViewRowEventArgs(Row))
+            End Sub)
+        Run(Sub() Main.MainWizard.SelectedIndex = 2)
+        Assert.Equal(39, Points(Field(Of Chart)(Main, "Chart22"), 1))
+
+        ' Without a model no other tab opens.
+        Run(Sub() Main.MainWizard.SelectedIndex = 1)
+        ChooseModel(Main.ButtonSolutionModel1, "Select model")
+        Assert.Equal("Select model", Run(Function() Main.ButtonStartModel1.Text))
+        Run(Sub() Main.MainWizard.SelectedIndex = 2)
+        Assert.Equal(1, Run(Function() Main.MainWizard.SelectedIndex))
+        Run(Sub() Main.MainWizard.SelectedIndex = 0)
+        ChooseModel(Main.ButtonStartModel1, "All models", "N2 at 77 K, slit pores")
+        Run(Sub() Main.btnCalculate.PerformClick())
+        Assert.Equal(1, Run(Function() Main.MainWizard.SelectedIndex))
+    End Sub
+
+    ''' <summary>
+    ''' Opens the charts' context menu over Chart as a right click does, which tells it its source.
+    ''' </summary>
+    Private Sub OpenChartMenu(ByVal Chart As Chart)
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.ChartContextMenu, {Chart})
+        Main.ChartContextMenu.Show(Chart, New Point(5, 5))
+    End Sub
+
+    <Fact>
+    Public Sub F1_ChartsZoomShowFullScreenAndTellTheirPoints()
+        Dim Chart21 As Chart = Field(Of Chart)(Main, "Chart21")
+        Dim Chart22 As Chart = Field(Of Chart)(Main, "Chart22")
+        Dim Layout As TableLayoutPanel = Run(Function() CType(Chart21.Parent.Parent, TableLayoutPanel))
+        Dim Click As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+        Run(Sub() Raise(Chart21, "OnMouseDown", Click))
+        Assert.Equal(100.0F, Run(Function() Layout.ColumnStyles(0).Width))
+        Assert.Equal(0.0F, Run(Function() Layout.ColumnStyles(2).Width))
+        Run(Sub() Raise(Chart21, "OnMouseDown", Click))
+        Assert.Equal(25.0F, Run(Function() Layout.ColumnStyles(2).Width))
+        Assert.Null(Run(Function() Layout.Tag))
+
+        Run(Sub() OpenChartMenu(Chart22))
+        Run(Sub() Main.ChartCMZoom.PerformClick())
+        Assert.Equal(100.0F, Run(Function() Layout.ColumnStyles(2).Width))
+        Run(Sub() OpenChartMenu(Chart22))
+        Run(Sub() Main.ChartCMZoom.PerformClick())
+        Assert.Null(Run(Function() Layout.Tag))
+
+        Dim Inked As Integer
+        Run(Sub() OpenChartMenu(Chart22))
+        Run(Sub() Main.ChartCMFullScreen.PerformClick(),
+            Sub(f)
+                Dim Picture As Bitmap = CType(CType(f, FormZoom).ZoomImg.Image, Bitmap)
+                For x As Integer = 0 To Picture.Width - 1 Step 4
+                    For y As Integer = 0 To Picture.Height - 1 Step 4
+                        If Picture.GetPixel(x, y).ToArgb() = Color.Blue.ToArgb() Then Inked += 1
+                    Next
+                Next
+                Raise(CType(f, FormZoom).ZoomImg, "OnClick", EventArgs.Empty)
+            End Sub)
+        Assert.True(Inked > 10, "the isotherm's blue line is in the picture")
+        Assert.IsType(Of GroupBox)(Run(Function() Chart22.Parent))
+
+        ' The tooltip shows the point under the mouse, and hides elsewhere.
+        Dim Tip As Control = Field(Of Control)(Field(Of ToolTip)(Main, "ChartTooltip"), "tooltip_window")
+        Dim At As PointF = Run(Function()
+                                   Chart22.Refresh()
+                                   Dim Pane As ZedGraph.GraphPane = Field(Of ZedGraph.GraphPane)(Chart22, "LastPane")
+                                   Dim Row As DataRow = Main.B_ana.UserData.Rows(20)
+                                   Return Pane.GeneralTransform(CDbl(Row(0)), CDbl(Row(1)), ZedGraph.CoordType.AxisXYScale)
+                               End Function)
+        Run(Sub() Raise(Chart22, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, CInt(At.X), CInt(At.Y), 0)))
+        Assert.True(Run(Function() Tip.Visible))
+        Assert.StartsWith("X = ", Run(Function() Tip.Text))
+        Run(Sub() Raise(Chart22, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)))
+        Assert.False(Run(Function() Tip.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub G1_SettingsOkSavesTheSeparatorsAndCancelLeavesTheFile()
+        Run(Sub() Main.SettingsToolStripMenuItem.PerformClick(),
+            Sub(f)
+                CType(f, FormSettings).cbxDecSep.SelectedValue = "COMMA"
+                CType(f, FormSettings).cbxFldSep.SelectedValue = "SEMICOLON"
+                CType(f, FormSettings).btnOK.PerformClick()
+            End Sub)
+        Dim Saved As String = File.ReadAllText(Path.Combine(Folder, "settings.xml"))
+        Dim NextStart As New Settings
+        NextStart.Load()
+        Assert.Equal(SepDec.COMMA, NextStart.GetDecimalSeparator())
+        Assert.Equal(SepFld.SEMICOLON, NextStart.GetFieldSeparator())
+
+        Run(Sub() Main.SettingsToolStripMenuItem.PerformClick(),
+            Sub(f)
+                CType(f, FormSettings).cbxFldSep.SelectedValue = "TAB"
+                CType(f, FormSettings).btnCancel.PerformClick()
+            End Sub)
+        Assert.Equal(Saved, File.ReadAllText(Path.Combine(Folder, "settings.xml")))
+    End Sub
+
+    Private Shared SavedRes1 As DataTable
+
+    Private Sub SaveAs(ByVal Name As String)
+        Run(Sub() Main.SaveAsToolStripMenuItem.PerformClick(), ChooseFile(Main.ExportAnalysis, Path.Combine(Settings.PathSave, Name & ".sav")))
+    End Sub
+
+    <Fact>
+    Public Sub H1_SaveResultsWritesTheAnalysisWithTheChosenSeparators()
+        Dim Offered As String = Run(Function() Main.ExportAnalysis.FileName)
+        Run(Sub() Main.SaveAsToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Offered = Main.ExportAnalysis.FileName
+                ChooseFile(Main.ExportAnalysis, Path.Combine(Settings.PathSave, "first.sav"))(f)
+            End Sub)
+        Assert.Matches("^iso_slit_20A_\d{4}-\d\d-\d\d_\d{6}$", Offered)
+        SavedRes1 = B_ana.Res1.Copy()
+        Dim Saved As String = Path.Combine(Settings.PathSave, "first")
+        Assert.Contains("decimalseparator=""COMMA"" fieldseparator=""TAB""", File.ReadAllText(Saved & ".sav"))
+        For Each Name As String In {"UserData1", "Result1", "Result2", "Result3", "Result4", "Result5", "Result6", "Result7"}
+            Assert.True(File.Exists(Path.Combine(Saved, Name & ".txt")), Name)
+        Next
+        Assert.Matches("^\d,\d{6}e-\d{3}" & vbTab & "\d,\d{6}e\+\d{3}\r?$", File.ReadAllLines(Path.Combine(Saved, "UserData1.txt"))(0))
+        Run(Sub() Main.UpDawnLambda.Value = 0)
+        SaveAs("second")
+        Assert.True(File.Exists(Path.Combine(Settings.PathSave, "second.sav")))
+    End Sub
+
+    Private Function OverlayAnswer(ByVal Answer As Action(Of FormOverlays)) As Action(Of Form)
+        Return Sub(f) Answer(CType(f, FormOverlays))
+    End Function
+
+    <Fact>
+    Public Sub I1_OverlaysListLoadClearAndDeleteSavedAnalyses()
+        Dim Chart31 As Chart = Field(Of Chart)(Main, "Chart31")
+        ' Saved with COMMA and TAB; they load back whatever the settings are now.
+        Run(Sub()
+                Main.sett.SetDecimalSeparator(SepDec.DOT)
+                Main.sett.SetFieldSeparator(SepFld.SPACE)
+            End Sub)
+        Run(Sub() Main.MainWizard.SelectedIndex = 2)
+        Assert.Equal(2, Run(Function() Main.MainWizard.SelectedIndex))
+        Dim Listed As String() = Nothing
+        Run(Sub() Main.btnOverlay1.PerformClick(),
+            OverlayAnswer(Sub(o)
+                              Listed = o.lbOverlays.Items.Cast(Of Object)().Select(Function(x) x.ToString()).ToArray()
+                              o.lbOverlays.SelectedItem = "first"
+                              o.btnOK.PerformClick()
+                          End Sub))
+        Assert.Equal({"first", "second"}, Listed.OrderBy(Function(x) x))
+        Assert.Equal("first", Run(Function() Main.lblOverlay1.Text))
+        Assert.Equal(200, Points(Chart31, 1))
+        Dim Loaded As DataTable = Run(Function() Main.Overlays(0).Res1)
+        For Each i As Integer In {0, 100, 199}
+            For c As Integer = 0 To 2
+                Assert.Equal(CDbl(SavedRes1.Rows(i)(c)), CDbl(Loaded.Rows(i)(c)), 1.0E-5 * (1 + Math.Abs(CDbl(SavedRes1.Rows(i)(c)))))
+            Next
+        Next
+
+        Run(Sub() Main.btnOverlay1.PerformClick(), OverlayAnswer(Sub(o)
+                                                                    Assert.Equal("first", o.lbOverlays.SelectedItem)
+                                                                    o.lbOverlays.SelectedIndex = -1
+                                                                    o.btnOK.PerformClick()
+                                                                End Sub))
+        Assert.Equal("Add Overlay", Run(Function() Main.lblOverlay1.Text))
+        Assert.Equal(0, Points(Chart31, 1))
+
+        Dim Left As Integer
+        Run(Sub() Main.btnOverlay2.PerformClick(), OverlayAnswer(Sub(o)
+                                                                    o.lbOverlays.SelectedItem = "second"
+                                                                    o.btnDelete.PerformClick()
+                                                                    Left = o.lbOverlays.Items.Count
+                                                                    o.btnCancel.PerformClick()
+                                                                End Sub))
+        Assert.Equal(1, Left)
+        Assert.False(File.Exists(Path.Combine(Settings.PathSave, "second.sav")))
+        Assert.False(Directory.Exists(Path.Combine(Settings.PathSave, "second")))
+    End Sub
+
+    <Fact>
+    Public Sub J1_ExportCsvWritesTheSheet()
+        Run(Sub() Main.MainWizard.SelectedIndex = 1)
+        Run(Sub() Main.ExportCSVToolStripMenuItem.PerformClick(), ChooseFile(Main.ExportCSV, Path.Combine(Settings.PathExport, "sheet.txt")))
+        Dim Lines As String() = File.ReadAllLines(Path.Combine(Settings.PathExport, "sheet.CSV"))
+        Dim Separator As String = New ExportSettings().FieldSeparator
+        Assert.Equal(201, Lines.Length)
+        Assert.Equal(22, Lines.Select(Function(l) l.Split({Separator}, StringSplitOptions.None).Length - 1).Distinct().Single())
+        Assert.Equal({"w", "dV/dw", "V cum", "dS/dw", "S cum"}, Lines(0).Split({Separator}, StringSplitOptions.None).Skip(7).Take(5))
+        Assert.StartsWith("SAIEUS NLDFT ANALYSIS", Lines(1))
+        Assert.StartsWith("Lambda" & Separator & Separator & "0", Lines(17))
+    End Sub
+
+    <Fact>
+    Public Sub K1_PrintPdfWritesTheFourPageReport()
+        Dim Report As String = Path.Combine(Settings.PathPDF, "report.pdf")
+        ' Without a PDF viewer to open it with, the program says so and leaves the file.
+        Dim Messages As List(Of String) = Run(Sub() Main.PrintToolStripMenuItem.PerformClick(), ChooseFile(Main.SFD_PDF, Report), CloseIt)
+        Assert.All(Messages, Sub(m) Assert.StartsWith("Problem save a file.", m))
+        Dim Doc As PdfSharp.Pdf.PdfDocument = PdfSharp.Pdf.IO.PdfReader.Open(Report, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+        Assert.Equal(4, Doc.PageCount)
+        Assert.Equal("Pore width, Å", Run(Function() Field(Of Chart)(Main, "Chart33").ChartAreas(0).AxisX.Title))
+    End Sub
+
+    <Fact>
+    Public Sub L1_AboutShowsTheProgramsTitleAndVersion()
+        Dim Messages As List(Of String) = Run(Sub() Main.About1.PerformClick(), CloseIt)
+        Assert.StartsWith(Run(Function() Main.About0), Messages.Single())
+        Assert.Contains(GetType(Form1).Assembly.GetName().Version.ToString(), Messages.Single())
+    End Sub
+
+    <Fact>
+    Public Sub Z1_ExitClosesTheProgram()
+        Run(Sub() Main.MMFileExit.PerformClick())
+        Assert.True(Main.IsDisposed OrElse Not Main.Visible)
     End Sub
 End Class
