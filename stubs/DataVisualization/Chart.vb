@@ -74,7 +74,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Pane.Chart.Fill = New ZedGraph.Fill(Area.BackColor)
 
             Dim UsesX2, UsesY2, InLegend As Boolean
-            For Each S As Series In Series.List
+            ' ZedGraph draws its first curve on top; later series go on top, as in the chart control.
+            For Each S As Series In Enumerable.Reverse(Series.List)
                 If S.ChartArea IsNot Nothing AndAlso S.ChartArea <> Area.Name Then Continue For
                 Dim Points As New ZedGraph.PointPairList
                 For Each P As DataPoint In S.Points.List
@@ -139,6 +140,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Target.MajorGrid.IsVisible = Source.MajorGrid.Enabled
             Target.MajorGrid.Color = Source.MajorGrid.LineColor
             Target.Type = If(Source.IsLogarithmic, ZedGraph.AxisType.Log, ZedGraph.AxisType.Linear)
+            ' Plain numbers: libgdiplus places the exponent of "10^n" labels over the "0".
+            Target.Scale.IsUseTenPower = False
             ' A logarithmic axis can't start at or below zero; such a limit is left automatic.
             If Not Double.IsNaN(Source.Minimum) AndAlso Not (Source.IsLogarithmic And Source.Minimum <= 0) Then
                 Target.Scale.Min = Source.Minimum
