@@ -38,6 +38,12 @@ Public Class ProgramJobs
             Assert.True(Directory.Exists(Path.Combine(Folder, Name)), Name)
         Next
         Assert.True(File.Exists(Path.Combine(Folder, "settings.xml")))
+
+        ' The splash screen that My.Application shows first: its texts, none over another.
+        Dim Labels As Label() = Run(Function() New SplashScreen2().Controls.OfType(Of Label)().ToArray())
+        Assert.Contains(Labels, Function(l) l.Text = "SAIEUS")
+        Assert.Contains(Labels, Function(l) l.Text.Contains(GetType(Form1).Assembly.GetName().Version.ToString(3)))
+        Assert.DoesNotContain(Labels, Function(l) Labels.Any(Function(o) o IsNot l AndAlso o.Bounds.IntersectsWith(l.Bounds)))
     End Sub
 
     <Fact>
@@ -402,6 +408,12 @@ Public Class ProgramJobs
         Assert.All(Messages, Sub(m) Assert.StartsWith("Problem save a file.", m))
         Dim Doc As PdfSharp.Pdf.PdfDocument = PdfSharp.Pdf.IO.PdfReader.Open(Report, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
         Assert.Equal(4, Doc.PageCount)
+        ' The scale of each transform on a page: the page's own (1), the logo (75 pt wide) and the
+        ' charts, 1200 px at 150 dpi being 576 pt.
+        Dim Widths As String() = Doc.Pages.Cast(Of PdfSharp.Pdf.PdfPage)().Select(
+            Function(Page) String.Join(" ", PdfSharp.Pdf.Content.ContentReader.ReadContent(Page).OfType(Of PdfSharp.Pdf.Content.Objects.COperator)().
+                Where(Function(o) o.OpCode.Name = "cm").Select(Function(o) Math.Round(Double.Parse(o.Operands(0).ToString(), Globalization.CultureInfo.InvariantCulture))))).ToArray()
+        Assert.Equal({"1 75 576 576", "1 75 576 576", "1 75 576 576", "1 75 288 288 576"}, Widths)
         Assert.Equal("Pore width, Å", Run(Function() Field(Of Chart)(Main, "Chart33").ChartAreas(0).AxisX.Title))
     End Sub
 
