@@ -59,7 +59,7 @@ Friend Module Gui
                 If Next_ >= answers.Length Then Throw New Exception("Unexpected dialog: " & Dialog.Text & " " & MessageText(Dialog))
                 ' Mono's file dialog fills its file view on a thread of its own, and deadlocks when it is
                 ' closed before that is done.
-                Thread.Sleep(500)
+                Thread.Sleep(800)
                 Dim Text As String = CStr(Main.Invoke(Function() MessageText(Dialog)))
                 If Text IsNot Nothing Then Messages.Add(Text)
                 Dim Answer As Action(Of Form) = answers(Next_)
