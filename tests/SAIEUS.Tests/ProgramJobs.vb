@@ -57,6 +57,20 @@ Public Class ProgramJobs
         Assert.Contains(String.Format(Global.SAIEUS.My.Resources.ResourceManager.GetString("ERRCSVSIZELIMIT"), 10 * 1024 * 1024), OpenIsotherm(Bad, CloseIt)(0))
     End Sub
 
+    ''' <summary>
+    ''' Selects a row of the isotherm grid and presses Delete. Mono's grid doesn't raise
+    ''' UserDeletedRow after it, as the framework's does, so this raises it.
+    ''' </summary>
+    Private Sub DeleteRow(ByVal Index As Integer)
+        Run(Sub()
+                Main.dgvUserData.ClearSelection()
+                Main.dgvUserData.Rows(Index).Selected = True
+                Dim Row As DataGridViewRow = Main.dgvUserData.Rows(Index)
+                Raise(Main.dgvUserData, "ProcessDeleteKey", Keys.Delete)
+                Raise(Main.dgvUserData, "OnUserDeletedRow", New DataGridViewRowEventArgs(Row))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub B2_GridMenuPastesCopiesSelectsAndDeletes()
         Dim Chart1 As Chart = Field(Of Chart)(Main, "Chart1")
@@ -88,15 +102,7 @@ Public Class ProgramJobs
         Run(Sub() Main.SelectAllToolStripMenuItem.PerformClick())
         Assert.Equal(2, Run(Function() Main.dgvUserData.SelectedRows.Count))
 
-        ' The Delete key removes the selected row; Mono's grid doesn't raise UserDeletedRow after it,
-        ' as the framework's does, so the test raises it.
-        Run(Sub()
-                Main.dgvUserData.ClearSelection()
-                Main.dgvUserData.Rows(0).Selected = True
-                Dim Row As DataGridViewRow = Main.dgvUserData.Rows(0)
-                Raise(Main.dgvUserData, "ProcessDeleteKey", Keys.Delete)
-                Raise(Main.dgvUserData, "OnUserDeletedRow", New DataGridViewRowEventArgs(Row))
-            End Sub)
+        DeleteRow(0)
         Assert.Equal(1, Run(Function() Main.dgvUserData.Rows.Count))
         Assert.Equal(1, Points(Chart1, 0))
     End Sub
@@ -207,13 +213,7 @@ Public Class ProgramJobs
 
         ' Leaving the Start tab after the data changed recalculates.
         Run(Sub() Main.MainWizard.SelectedIndex = 0)
-        Run(Sub()
-                Main.dgvUserData.ClearSelection()
-                Main.dgvUserData.Rows(39).Selected = True
-                Dim Row As DataGridViewRow = Main.dgvUserData.Rows(39)
-                Raise(Main.dgvUserData, "ProcessDeleteKey", Keys.Delete)
-                Raise(Main.dgvUserData, "OnUserDeletedRow", New DataGridViewRowEventArgs(Row))
-            End Sub)
+        DeleteRow(39)
         Run(Sub() Main.MainWizard.SelectedIndex = 2)
         Assert.Equal(39, Points(Field(Of Chart)(Main, "Chart22"), 1))
 
