@@ -242,7 +242,6 @@ Module Mod_math
 
             ' Takes the active column with the largest positive dual value whose
             ' least-squares value comes out positive; a column that doesn't is passed over.
-            t = 0
             Do
                 wmax = 0.0
                 t = 0
@@ -311,12 +310,10 @@ Module Mod_math
     ''' </summary>
     Private Sub NnlsResidual(ByRef a(,) As Double, ByVal m As Integer, ByVal n As Integer, ByRef b() As Double,
                              ByRef x() As Double, ByRef zz(,) As Double)
-        Dim i, j As Integer
-        For i = 1 To m
-            zz(i, 1) = b(i)
-            For j = 1 To n
-                zz(i, 1) = zz(i, 1) - a(i, j) * x(j)
-            Next
+        Dim Fit(m) As Double
+        Call axb1(a, x, Fit, m, n)
+        For i As Integer = 1 To m
+            zz(i, 1) = b(i) - Fit(i)
         Next
     End Sub
 
