@@ -237,13 +237,16 @@ Partial Public Class Form1
             outgoingData.AutoDetect = True
 
             Try
-                Utils.LoadCSVFile(OpenImportData.FileName, UserDataTable, outgoingData)
+                ' Each file is parsed into a table of its own, so the grid's table stays as it was.
+                Dim fileTable As DataTable = Nothing
+                Utils.LoadCSVFile(OpenImportData.FileName, fileTable, outgoingData)
                 ' Only two-column files are accepted. This check runs before any label or the
                 ' grid is updated, so a rejected file leaves them as they were.
-                If UserDataTable.Columns.Count <> 2 Then
+                If fileTable.Columns.Count <> 2 Then
                     MessageBox.Show("Invalid column count")
                     Exit Sub
                 End If
+                UserDataTable = fileTable
 
                 B_ana.UserFileName = Path.GetFileNameWithoutExtension(OpenImportData.FileName)
 
