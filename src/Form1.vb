@@ -27,10 +27,10 @@ Partial Public Class Form1
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
-    ''' Starts at zero until assigned. Decimal holds base-ten fractions such as 0.1 exactly, which
-    ''' Double does not.
+    ''' The fixed step of the scale boxes. Decimal holds base-ten fractions such as 0.1 exactly,
+    ''' which Double does not.
     ''' </summary>
-    Private incr As Decimal
+    Private incr As Decimal = 1
 
     ''' <summary>
     ''' This field is public, so code outside the form can read or replace it. It is Nothing until
