@@ -49,12 +49,20 @@ Public Class ProgramJobs
     <Fact>
     Public Sub B1_OpenIsothermRejectsThreeColumnsTextAndOversizedFiles()
         Dim Bad As String = Path.Combine(Folder, "bad.txt")
-        File.WriteAllText(Bad, "0.1" & vbTab & "1" & vbTab & "2" & Environment.NewLine & "0.2" & vbTab & "3" & vbTab & "4" & Environment.NewLine)
-        Assert.Contains("Invalid column count", OpenIsotherm(Bad, CloseIt)(0))
+        Dim Three As String = Path.Combine(Folder, "three.txt")
+        File.WriteAllText(Three, "0.1" & vbTab & "1" & vbTab & "2" & Environment.NewLine & "0.2" & vbTab & "3" & vbTab & "4" & Environment.NewLine)
+        Assert.Contains("Invalid column count", OpenIsotherm(Three, CloseIt)(0))
+        ' A rejected file leaves no trace: the next valid file opens, and a rejected file after it
+        ' leaves its grid and labels.
+        Assert.Empty(OpenIsotherm(Isotherm))
+        Assert.Equal(40, Run(Function() Main.dgvUserData.Rows.Count))
+        Assert.Contains("Invalid column count", OpenIsotherm(Three, CloseIt)(0))
         File.WriteAllText(Bad, "0.1" & vbTab & "1" & Environment.NewLine & "0.2" & vbTab & "abc" & Environment.NewLine)
         Assert.Contains("Invalid data format file", OpenIsotherm(Bad, CloseIt)(0))
         File.WriteAllText(Bad, New String("1"c, 10 * 1024 * 1024 + 1))
         Assert.Contains(String.Format(Global.SAIEUS.My.Resources.ResourceManager.GetString("ERRCSVSIZELIMIT"), 10 * 1024 * 1024), OpenIsotherm(Bad, CloseIt)(0))
+        Assert.Equal(40, Run(Function() Main.dgvUserData.Rows.Count))
+        Assert.Equal("iso_slit_20A", Run(Function() Main.lblIsoterm1.Text))
     End Sub
 
     ''' <summary>
@@ -199,7 +207,12 @@ Public Class ProgramJobs
         Dim Chart21 As Chart = Field(Of Chart)(Main, "Chart21")
         Run(Sub() Main.PSDMax.Value = 50)
         Run(Sub() Main.PSDMin.Value = 2)
-        Assert.Equal({2.0, 50.0}, Run(Function() {Chart21.ChartAreas(0).AxisX.Minimum, Chart21.ChartAreas(0).AxisX.Maximum}))
+        ' The up arrows step the maximum by 1 and the minimum by 0.1.
+        Run(Sub()
+                Main.PSDMax.UpButton()
+                Main.PSDMin.UpButton()
+            End Sub)
+        Assert.Equal({2.1, 51.0}, Run(Function() {Chart21.ChartAreas(0).AxisX.Minimum, Chart21.ChartAreas(0).AxisX.Maximum}))
         Run(Sub() Main.cbLogScale.Checked = True)
         Assert.True(Run(Function() Chart21.ChartAreas(0).AxisX.IsLogarithmic))
         Assert.Equal(1.0, Run(Function() Chart21.ChartAreas(0).AxisX.Minimum))
@@ -422,6 +435,9 @@ Public Class ProgramJobs
         Dim Messages As List(Of String) = Run(Sub() Main.About1.PerformClick(), CloseIt)
         Assert.StartsWith(Run(Function() Main.About0), Messages.Single())
         Assert.Contains(GetType(Form1).Assembly.GetName().Version.ToString(), Messages.Single())
+        ' Both panes of the INFO tab tell about the program.
+        Assert.Contains("Steps", Run(Function() Main.RichTextBox1.Text))
+        Assert.Contains("settings.xml", Run(Function() Main.RichTextBox2.Text))
     End Sub
 
     <Fact>
