@@ -8,7 +8,7 @@ Imports System.Drawing.Imaging
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ' Define fixed increment for NumericBoxes
+    ' The fixed increment for NumericBoxes, incr, is set where Form1.vb declares it.
 
     Private WithEvents Chart32 As System.Windows.Forms.DataVisualization.Charting.Chart
     Private WithEvents Chart31 As System.Windows.Forms.DataVisualization.Charting.Chart
