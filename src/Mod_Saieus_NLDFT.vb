@@ -484,7 +484,7 @@ label11:
         ' Trapezoid rule over msi sub-steps of width hsp/msi. It accumulates moments 0..rsp of the
         ' density in local interval coordinates.
         For iq = 1 To nsp
-            For m1 = (iq - 1) * msi To iq * msi - 1
+            For m1 = (iq - 1) * msi + 1 To iq * msi
                 dens0 = dens_int(i, m1)
                 dens1 = dens_int(i, m1 + 1)
                 xc1 = (m1 - (iq - 1) * msi - 1) * hd

@@ -95,9 +95,10 @@ Module Mod_spline
         Dim s3, s4 As Double
         y = 0.0
         For i = 1 To nsp
-            s3 = csp(i, 3) : s4 = csp(i, 4)
+            s3 = csp(i, 2) : s4 = csp(i, 3)
 
-            ' Reads columns 3 and 4, so csp needs column 4; a row with both equal to 1 adds 28.
+            ' The integral over the interval of the squared second derivative, 2*s3 + 6*s4*t, for
+            ' t from 0 to 1; a row with both equal to 1 adds 28.
             y = y + 4 * s3 * s3 + 12 * s3 * s4 + 12 * s4 * s4
         Next
     End Sub

@@ -46,6 +46,35 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub Splines_IntegrateTheBasisAndTheSquaredSecondDerivativeOverWholeIntervals()
+        ' The sizes that saieus sets: 70 cubic basis functions on 73 intervals of 5 steps each.
+        ms = 70 : rsp = 3 : nsp = ms + rsp : msi = 5
+        Dim Before As Double = hsp
+        hsp = 0.1
+        ' A density of 1 at each grid node that interp_kernel writes, 1 to nsp * msi + 1.
+        Dim Density(700, 500) As Double
+        For m As Integer = 1 To nsp * msi + 1
+            Density(1, m) = 1
+        Next
+        GetType(Mod_Saieus_NLDFT).GetField("dens_int", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Density)
+        Dim f(700) As Double
+        grad(1, f)
+        hsp = Before
+        ' Each basis function integrates to one interval's width.
+        For iq As Integer = 1 To ms
+            Assert.Equal(0.1, f(iq), 12)
+        Next
+
+        ' One basis function: its second derivative is 1, -2 and 1 at its inner knots, and 0 at
+        ' its ends, so the integral of its square is 8/3.
+        Dim Weights(150) As Double, Pieces(100, 4) As Double, Roughness As Double
+        Weights(5) = 1
+        cev(Weights, Pieces)
+        g2sp(Roughness, Pieces)
+        Assert.Equal(8 / 3, Roughness, 12)
+    End Sub
+
+    <Fact>
     Public Sub BothShippedModelsLoad()
         For Each Name As String In {"N2 at 77 K, slit pores", "N2 at 77 K, cylindrical pores"}
             Dim Model As Models.Model = Models.GetModel(ModelId(Name))
