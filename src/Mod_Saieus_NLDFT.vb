@@ -335,7 +335,7 @@ label11:
                 dvs(i) = dvs_loc(i)
                 ' Equal neighbouring residuals would make the fit and the spline below
                 ' ill-defined, so both corner estimates are skipped.
-                If dvs_loc(i) = dvs_loc(i + 1) Then nn0 = 0
+                If i < nn AndAlso dvs_loc(i) = dvs_loc(i + 1) Then nn0 = 0
             Next
 
 

@@ -43,6 +43,12 @@ Public Class CalculationTests
         Ana.Lambda = pxl0 + 2
         Assert.True(HidingComputation.Run(Ana))
         Assert.NotEqual(StDev, Ana.StDev)
+
+        ' A sweep over as many smoothing levels as the arrays hold.
+        nns = 50
+        init_flag = 1
+        saieus(1, Ana.EC1, Ana.EC2, Ana.EC11)
+        Assert.InRange(pxl0, -3.0, 7.0)
     End Sub
 
     <Fact>
