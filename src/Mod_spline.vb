@@ -204,7 +204,8 @@ Module Mod_spline
             a(i, 3) = d(0, i) * d(1, i + 1) + d(1, i) * d(2, i + 1)
             a(i, 4) = d(0, i) * d(2, i + 2)
         Next
-        ' r2 starts at -pold so the first pass, with t = 0 and r2 = 0, cannot meet the exit test.
+        ' r2 starts at -pold so that, with sy > 0, the first pass (t = 0, r2 = 0) cannot meet the
+        ' tests on r2.
         ' When sy = 0, pold is 0 and the loop ends after that pass with t = 0, which leaves the
         ' interpolating spline.
         r2 = -pold
@@ -236,9 +237,9 @@ Module Mod_spline
             'Solve for difference change w.r.t. smoothing parameter
             'correction and revise smoothing parameter.
             r = r2 : r2 = r1 * t ^ 2
-            ' The loop stops once r2 reaches pold or fails to grow over the previous pass; nothing
-            ' else bounds the number of passes.
-            If r2 >= pold Or r2 <= r Then Exit Do
+            ' The loop stops once r2 reaches pold or fails to grow over the previous pass, or at
+            ' once when r1 is 0: data on a straight line, which no smoothing changes.
+            If r2 >= pold Or r2 <= r Or r1 = 0 Then Exit Do
             f = 0.0 : h = (w(2) - w(1)) / (x(2) - x(1))
             For i = 2 To n - 1
                 r = h

@@ -81,6 +81,18 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub Spline3_LeavesPointsOnAStraightLineAsTheyAre()
+        Dim x(99), y(99), a(100, 4) As Double, Slope As Double
+        For i As Integer = 1 To 5
+            x(i) = i
+            y(i) = 2 * i
+        Next
+        Assert.True(Threading.Tasks.Task.Run(Sub() spline3(5, x, y, 0.015, a)).Wait(5000), "spline3 came back")
+        fsp3(2.5, 1, 5, x, a, Slope)
+        Assert.Equal(2.0, Slope, 10)
+    End Sub
+
+    <Fact>
     Public Sub BothShippedModelsLoad()
         For Each Name As String In {"N2 at 77 K, slit pores", "N2 at 77 K, cylindrical pores"}
             Dim Model As Models.Model = Models.GetModel(ModelId(Name))
