@@ -7,7 +7,7 @@ Module Models
     Private MenuClickEventHandler As EventHandler
     Public Class Model
         Public ModelId As String
-        Public Name As String
+        Public Name As String = ""
         Public Version As String
         Public Desc As String
         Public FileName As String

@@ -26,6 +26,16 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub ModelTree_TakesAModelFileWithNoName()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "saieus-models-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(Folder, "Gas"))
+        File.WriteAllText(Path.Combine(Folder, "Gas", "unnamed.model"), "<model><version>1</version><filename>k.txt</filename></model>")
+        Dim Tree As New ModelTree(Folder)
+        Tree.MakeTree()
+        Assert.Equal("", Tree.GetRoot.Categories.Single().Models.Single().Name)
+    End Sub
+
+    <Fact>
     Public Sub Settings_AreWrittenAndReadBackAndUnknownNamesFallBack()
         Dim Before As String = Settings.MainPath
         Settings.MainPath = Path.Combine(Path.GetTempPath(), "saieus-settings-" & Guid.NewGuid().ToString("N"))
