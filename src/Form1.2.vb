@@ -194,7 +194,7 @@ Partial Public Class Form1
             Chart1.Series(0).Points.DataBind(B_ana.UserData.Rows, B_ana.UserData.Columns(0).ColumnName, B_ana.UserData.Columns(1).ColumnName, "")
 
             ' A logarithmic X axis needs every pressure to be above zero.
-            Chart1.ChartAreas(0).AxisX.IsLogarithmic = True
+            Chart1.ChartAreas(0).AxisX.IsLogarithmic = ep.Skip(1).Take(lp_(1)).Min() > 0
 
             ' Descriptions are looked up by the chart's Name, so ChartDesc keys must match the
             ' chart control names.
@@ -202,9 +202,9 @@ Partial Public Class Form1
             Chart1.ChartAreas(0).AxisY.Title = GetChartDesc(Chart1.Name, ChartDescProperty.AxisYTitle)
 
             Chart2.Series(0).Points.DataBind(B_ana.UserData.Rows, B_ana.UserData.Columns(0).ColumnName, B_ana.UserData.Columns(1).ColumnName, "")
-            ' The axis maximum is rounded to two decimals, so an ep_max of 0.9871 becomes
+            ' The axis maximum is rounded up to two decimals, so an ep_max of 0.9831 becomes
             ' 0.99.
-            Chart2.ChartAreas(0).AxisX.Maximum = Math.Round(ep_max, 2)
+            Chart2.ChartAreas(0).AxisX.Maximum = Math.Ceiling(ep_max * 100) / 100
             Chart2.ChartAreas(0).AxisX.Minimum = 0
             Chart2.ChartAreas(0).AxisX.Title = GetChartDesc(Chart2.Name, ChartDescProperty.AxisXTitle)
             Chart2.ChartAreas(0).AxisY.Title = GetChartDesc(Chart2.Name, ChartDescProperty.AxisYTitle)

@@ -27,6 +27,7 @@ Partial Public Class Form1
             ' bound table needs at least two columns.
             Chart22.Series(0).Points.DataBind(B_ana.UserData.Rows, B_ana.UserData.Columns(0).ColumnName, B_ana.UserData.Columns(1).ColumnName, "")
             Chart22.Series(1).Points.DataBind(B_ana.Res2.Rows, B_ana.Res2.Columns(0).ColumnName, B_ana.Res2.Columns(1).ColumnName, "")
+            Chart22.ChartAreas(0).AxisX.IsLogarithmic = ep.Skip(1).Take(lp_(1)).Min() > 0
             Chart22.ChartAreas(0).AxisX.Title = GetChartDesc(Chart22.Name, ChartDescProperty.AxisXTitle)
             Chart22.ChartAreas(0).AxisY.Title = GetChartDesc(Chart22.Name, ChartDescProperty.AxisYTitle)
             Chart22.ChartAreas(0).AxisX.TitleFont = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
@@ -35,8 +36,8 @@ Partial Public Class Form1
 
             Chart25.Series(0).Points.DataBind(B_ana.UserData.Rows, B_ana.UserData.Columns(0).ColumnName, B_ana.UserData.Columns(1).ColumnName, "")
             Chart25.Series(1).Points.DataBind(B_ana.Res2.Rows, B_ana.Res2.Columns(0).ColumnName, B_ana.Res2.Columns(1).ColumnName, "")
-            ' The X axis runs from 0 to ep_max rounded to two decimals, so 12.346 becomes 12.35.
-            Chart25.ChartAreas(0).AxisX.Maximum = Math.Round(ep_max, 2)
+            ' The X axis runs from 0 to ep_max rounded up to two decimals, so 12.341 becomes 12.35.
+            Chart25.ChartAreas(0).AxisX.Maximum = Math.Ceiling(ep_max * 100) / 100
             Chart25.ChartAreas(0).AxisX.Minimum = 0
             Chart25.ChartAreas(0).AxisX.Title = GetChartDesc(Chart25.Name, ChartDescProperty.AxisXTitle)
             Chart25.ChartAreas(0).AxisY.Title = GetChartDesc(Chart25.Name, ChartDescProperty.AxisYTitle)

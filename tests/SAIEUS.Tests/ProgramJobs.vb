@@ -88,8 +88,9 @@ Public Class ProgramJobs
         Assert.Equal(3, Run(Function() Main.dgvUserData.Rows.Count))
         Assert.Equal(3, Points(Chart1, 0))
 
-        ' Ctrl+V of lines with no heading asks for the name.
-        Run(Sub() Clipboard.SetText("0.002" & vbTab & "11" & vbCrLf & "0.02" & vbTab & "21"))
+        ' Ctrl+V of lines with no heading asks for the name. A pressure of 0 has no place on a
+        ' logarithmic axis.
+        Run(Sub() Clipboard.SetText("0" & vbTab & "11" & vbCrLf & "0.02" & vbTab & "21"))
         Run(Sub() Raise(Main.dgvUserData, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V)),
             Sub(f)
                 f.Controls.OfType(Of TextBox)().First().Text = "Typed"
@@ -97,6 +98,7 @@ Public Class ProgramJobs
             End Sub)
         Assert.Equal("Typed", Run(Function() Main.lblIsoterm1.Text))
         Assert.Equal(2, Run(Function() Main.dgvUserData.Rows.Count))
+        Assert.False(Run(Function() Chart1.ChartAreas(0).AxisX.IsLogarithmic))
 
         Run(Sub()
                 Main.dgvUserData.ClearSelection()
@@ -113,6 +115,7 @@ Public Class ProgramJobs
         DeleteRow(0)
         Assert.Equal(1, Run(Function() Main.dgvUserData.Rows.Count))
         Assert.Equal(1, Points(Chart1, 0))
+        Assert.True(Run(Function() Chart1.ChartAreas(0).AxisX.IsLogarithmic))
     End Sub
 
     <Fact>
