@@ -203,6 +203,11 @@ Friend Module Utils
                             End If
                     End Select
                 Next
+                ' Whole numbers carry no decimal separator, so any one reads them.
+                If MostProbableDec Is Nothing And MostProbableFld IsNot Nothing Then
+                    aOptions.FieldSeparator = MostProbableFld
+                    MostProbableDec = aOptions.NumberDecimalSeparator
+                End If
                 If (MostProbableDec Is Nothing Or _
                     MostProbableFld Is Nothing) Then
                     System.Windows.Forms.MessageBox.Show("Import error")
@@ -228,7 +233,7 @@ Friend Module Utils
                     Continue For
                 End If
 
-                If (rows = 1) Then
+                If (arr Is Nothing) Then
                     Dim CurCount As Integer = lineText.Split(aOptions.FieldSeparator.ToCharArray).Count
                     ReDim arr(0 To CurCount - 1)
                 End If
@@ -341,7 +346,7 @@ Friend Module Utils
         Try
             myStream.Write(strData)
         Catch ex As Exception
-
+            Throw
         Finally
 
             If Not (myStream Is Nothing) Then
