@@ -317,6 +317,7 @@ Partial Public Class Form1
             ThisChart.ChartAreas(0).AxisY2.LabelStyle.Enabled = False
         End If
 
+        If FormZoom.ZoomImg.Image IsNot Nothing Then FormZoom.ZoomImg.Image.Dispose()
         FormZoom.ZoomImg.Image = bmp
 
         ' The chart returns to its GroupBox before the dialog opens, so FormZoom shows only the
@@ -435,7 +436,7 @@ Partial Public Class Form1
                     If fnIdx >= 0 Then
                         fnIdx = fnIdx
                     Else
-                        fnIdx = ClipboardLines(1).Length - 1
+                        fnIdx = ClipboardLines(1).Length
                     End If
                     B_ana.UserFileName = ClipboardLines(1).Substring(0, fnIdx)
                     lblIsoterm1.Text = B_ana.UserFileName

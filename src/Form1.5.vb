@@ -74,8 +74,11 @@ Partial Public Class Form1
 
         PanTemp.Controls.Remove(ConvChart)
         CType(ParentGroupBox, GroupBox).Controls.Add(ConvChart)
+        PanTemp.Dispose()
 
-        Return XImage.FromStream(PngWithResolution(bmpTemp))
+        Dim Png As System.IO.MemoryStream = PngWithResolution(bmpTemp)
+        bmpTemp.Dispose()
+        Return XImage.FromStream(Png)
     End Function
 
     ''' <summary>
@@ -265,6 +268,7 @@ Partial Public Class Form1
             Catch ex As Exception
                 MessageBox.Show("Problem save a file." + ex.Message)
             End Try
+            logo.Dispose()
 
         End If
 
