@@ -27,7 +27,8 @@ Partial Public Class Form1
             ' bound table needs at least two columns.
             Chart22.Series(0).Points.DataBind(B_ana.UserData.Rows, B_ana.UserData.Columns(0).ColumnName, B_ana.UserData.Columns(1).ColumnName, "")
             Chart22.Series(1).Points.DataBind(B_ana.Res2.Rows, B_ana.Res2.Columns(0).ColumnName, B_ana.Res2.Columns(1).ColumnName, "")
-            Chart22.ChartAreas(0).AxisX.IsLogarithmic = ep.Skip(1).Take(lp_(1)).Min() > 0
+            ' Chart1 shows the same isotherm and is logarithmic only when every pressure is above zero.
+            Chart22.ChartAreas(0).AxisX.IsLogarithmic = Chart1.ChartAreas(0).AxisX.IsLogarithmic
             Chart22.ChartAreas(0).AxisX.Title = GetChartDesc(Chart22.Name, ChartDescProperty.AxisXTitle)
             Chart22.ChartAreas(0).AxisY.Title = GetChartDesc(Chart22.Name, ChartDescProperty.AxisYTitle)
             Chart22.ChartAreas(0).AxisX.TitleFont = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
