@@ -415,13 +415,13 @@ Public Class Analysis
         ' 22 Nothing entries; cells left unset stay DBNull and format as empty text.
         Dim aInitData(21) As String
 
-        Dim aData As Integer = GetTab2().Rows.Count
+        Dim aDataRows As Integer = GetTab2().Rows.Count
 
-        Dim aRowx As DataRow
-        Dim aRoy As DataRow
-        ' aData + 1 rows: row 0 for headers, rows 1..aData for data. The fixed labels reach row 19
-        ' and the isotherm block needs GetTab1's row count, so both must fit within aData.
-        For aRowCnt = 0 To aData
+        Dim aResultRow As DataRow
+        Dim aIsothermRow As DataRow
+        ' aDataRows + 1 rows: row 0 for headers, rows 1..aDataRows for data. The fixed labels reach
+        ' row 19 and the isotherm block needs GetTab1's row count, so both must fit within aDataRows.
+        For aRowCnt = 0 To aDataRows
             aTable.Rows.Add(aInitData)
         Next
 
@@ -444,15 +444,15 @@ Public Class Analysis
         aTable.Rows(0).Item(10) = "dS/dw"
         aTable.Rows(0).Item(11) = "S cum"
 
-        For Each aRowx In GetTab2.Rows
+        For Each aResultRow In GetTab2.Rows
             aRowCnt += 1
             ' "{0:e}" gives six decimals and a three-digit exponent, e.g. 0.00123 becomes
             ' "1.230000e-003", or "1,230000e-003" with a comma separator.
-            aTable.Rows(aRowCnt).Item(7) = String.Format(aCi, "{0:e}", aRowx.Item(0))
-            aTable.Rows(aRowCnt).Item(8) = String.Format(aCi, "{0:e}", aRowx.Item(1))
-            aTable.Rows(aRowCnt).Item(9) = String.Format(aCi, "{0:e}", aRowx.Item(2))
-            aTable.Rows(aRowCnt).Item(10) = String.Format(aCi, "{0:e}", aRowx.Item(3))
-            aTable.Rows(aRowCnt).Item(11) = String.Format(aCi, "{0:e}", aRowx.Item(4))
+            aTable.Rows(aRowCnt).Item(7) = String.Format(aCi, "{0:e}", aResultRow.Item(0))
+            aTable.Rows(aRowCnt).Item(8) = String.Format(aCi, "{0:e}", aResultRow.Item(1))
+            aTable.Rows(aRowCnt).Item(9) = String.Format(aCi, "{0:e}", aResultRow.Item(2))
+            aTable.Rows(aRowCnt).Item(10) = String.Format(aCi, "{0:e}", aResultRow.Item(3))
+            aTable.Rows(aRowCnt).Item(11) = String.Format(aCi, "{0:e}", aResultRow.Item(4))
         Next
         aRowCnt = 0
 
@@ -460,16 +460,16 @@ Public Class Analysis
         aTable.Rows(0).Item(15) = "Amount Adsorbed"
         aTable.Rows(0).Item(16) = "Fit"
 
-        For Each aRoy In GetTab1.Rows
+        For Each aIsothermRow In GetTab1.Rows
             aRowCnt += 1
-            aTable.Rows(aRowCnt).Item(14) = String.Format(aCi, "{0:e}", aRoy.Item(0))
-            aTable.Rows(aRowCnt).Item(15) = String.Format(aCi, "{0:e}", aRoy.Item(1))
-            aTable.Rows(aRowCnt).Item(16) = String.Format(aCi, "{0:e}", aRoy.Item(2))
+            aTable.Rows(aRowCnt).Item(14) = String.Format(aCi, "{0:e}", aIsothermRow.Item(0))
+            aTable.Rows(aRowCnt).Item(15) = String.Format(aCi, "{0:e}", aIsothermRow.Item(1))
+            aTable.Rows(aRowCnt).Item(16) = String.Format(aCi, "{0:e}", aIsothermRow.Item(2))
         Next
 
         Dim j As Integer
 
-        For i As Integer = 0 To aData
+        For i As Integer = 0 To aDataRows
             For j = 0 To 21
                 ' The separator follows every cell, so each line ends with one trailing separator.
                 aText.Append(String.Format("{0}{1}", aTable.Rows(i).Item(j), aOptions.FieldSeparator))

@@ -206,7 +206,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub About1_Click(sender As Object, e As EventArgs) Handles About1.Click
-        MsgBox(About0, MsgBoxStyle.OkOnly, "About SAIEUS")
+        MsgBox(AboutText, MsgBoxStyle.OkOnly, "About SAIEUS")
 
     End Sub
 

@@ -87,7 +87,7 @@ Partial Public Class Form1
         If FormOverlays.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' OK with no analysis chosen means the overlay slot is cleared. Its label is reset and
             ' its series emptied on all four charts.
-            If FormOverlays.LoadAlanisys Is Nothing Then
+            If FormOverlays.LoadedAnalysis Is Nothing Then
                 Select Case OverlayID
                     Case 0
                         lblOverlay1.Text = "Add Overlay"
@@ -105,7 +105,7 @@ Partial Public Class Form1
                 ' X always comes from column 0 of Res1 or Res31. Chart31 and Chart32 plot column
                 ' 1, while Chart33 and Chart34 plot column 2, so those tables must keep this
                 ' column order.
-                Overlays(OverlayID) = FormOverlays.LoadAlanisys
+                Overlays(OverlayID) = FormOverlays.LoadedAnalysis
                 Select Case OverlayID
                     Case 0
                         lblOverlay1.Text = Overlays(OverlayID).Name
@@ -396,10 +396,10 @@ Partial Public Class Form1
 
     Private Sub DataCMCopySelected_Click(sender As Object, e As EventArgs) Handles DataCMCopySelected.Click
         If dgvUserData.RowCount > 0 Then
-            Dim upCopiedTo As DataObject
-            upCopiedTo = dgvUserData.GetClipboardContent
+            Dim CopiedData As DataObject
+            CopiedData = dgvUserData.GetClipboardContent
             ' Passing True keeps the copied data on the clipboard after the application closes.
-            Clipboard.SetDataObject(upCopiedTo, True)
+            Clipboard.SetDataObject(CopiedData, True)
         End If
     End Sub
 
@@ -407,9 +407,9 @@ Partial Public Class Form1
 
         Dim LCI As Globalization.CultureInfo
         Dim separator As String
-        Dim NewLine As String
+        Dim PastedText As String
         Dim ClipboardLines As String()
-        Dim upArray As String()
+        Dim Fields As String()
         Dim NewUserDataTable As DataTable
         Dim fnIdx As Integer
 
@@ -419,16 +419,16 @@ Partial Public Class Form1
         B_ana.UserFileName = ""
 
         Try
-            NewLine = Clipboard.GetText 'UNICODE text Only
+            PastedText = Clipboard.GetText 'UNICODE text Only
             NewUserDataTable = New DataTable
 
             NewUserDataTable.Columns.Add("col1", GetType(Double))
             NewUserDataTable.Columns.Add("col2", GetType(Double))
 
             ' Both CRLF and bare LF line ends are accepted, and blank lines are discarded.
-            ClipboardLines = NewLine.Split({ControlChars.NewLine, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            ClipboardLines = PastedText.Split({ControlChars.NewLine, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
             ' protection
-            If NewLine.Length >= 8 AndAlso NewLine.Substring(0, 8) = "Isotherm" Then
+            If PastedText.Length >= 8 AndAlso PastedText.Substring(0, 8) = "Isotherm" Then
                 ' NxD dataGridView data heading
                 'Isotherm 3.578727e-05: Ar87 77.3K Src:Data1.ISO
                 Try
@@ -450,23 +450,23 @@ Partial Public Class Form1
             ' conversion to Double in Rows.Add reads both styles.
             For Each nlTxt As String In ClipboardLines
                 If separator = "," Then
-                    NewLine = nlTxt.Replace(".", separator)
+                    PastedText = nlTxt.Replace(".", separator)
                 Else
-                    NewLine = nlTxt.Replace(",", separator)
+                    PastedText = nlTxt.Replace(",", separator)
                 End If
 
-                upArray = NewLine.Split({vbTab}, StringSplitOptions.RemoveEmptyEntries)
+                Fields = PastedText.Split({vbTab}, StringSplitOptions.RemoveEmptyEntries)
 
                 ' A line is only taken when its tab-separated fields match the grid's column
                 ' count.
-                If upArray.Length = dgvUserData.ColumnCount Then
-                    If Not (String.IsNullOrEmpty(upArray(0)) Or String.IsNullOrEmpty(upArray(1))) Then
+                If Fields.Length = dgvUserData.ColumnCount Then
+                    If Not (String.IsNullOrEmpty(Fields(0)) Or String.IsNullOrEmpty(Fields(1))) Then
                         Try
                             ' Rows.Add converts the strings to Double using the current culture. A
                             ' line that fails before any row is stored is skipped, so header lines
                             ' are ignored. The first failure after a row is stored ends the loop,
                             ' and the rest of the clipboard is dropped.
-                            NewUserDataTable.Rows.Add(upArray(0), upArray(1))
+                            NewUserDataTable.Rows.Add(Fields(0), Fields(1))
                         Catch ex As Exception
                             If NewUserDataTable.Rows.Count > 0 Then
                                 Exit For

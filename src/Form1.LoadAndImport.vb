@@ -25,7 +25,7 @@ Partial Public Class Form1
         ' Created before the separator lists are bound below, whose handlers already write to it.
         sett = New Settings
         ChartTooltip = New ToolTip
-        About0 = String.Format("{0} {1}{2}{3}{2}{4}", My.Application.Info.Title, My.Application.Info.Version, vbCrLf,
+        AboutText = String.Format("{0} {1}{2}{3}{2}{4}", My.Application.Info.Title, My.Application.Info.Version, vbCrLf,
                                My.Application.Info.Description, My.Application.Info.Copyright)
         ' PDFsharp looks fonts up through gdi32, which only Windows has; elsewhere DejaVu Sans serves.
         If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
@@ -233,13 +233,13 @@ Partial Public Class Form1
             ' Calculation is disabled before the load, so a rejected column count or a failed
             ' parse leaves it disabled.
             CanCalculate(False)
-            Dim outgoingData As New ImportSettings
-            outgoingData.AutoDetect = True
+            Dim ImportOptions As New ImportSettings
+            ImportOptions.AutoDetect = True
 
             Try
                 ' Each file is parsed into a table of its own, so the grid's table stays as it was.
                 Dim fileTable As DataTable = Nothing
-                Utils.LoadCSVFile(OpenImportData.FileName, fileTable, outgoingData)
+                Utils.LoadCSVFile(OpenImportData.FileName, fileTable, ImportOptions)
                 ' Only two-column files are accepted. This check runs before any label or the
                 ' grid is updated, so a rejected file leaves them as they were.
                 If fileTable.Columns.Count <> 2 Then

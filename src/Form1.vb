@@ -58,7 +58,7 @@ Partial Public Class Form1
     ''' </summary>
     Public UserDataTable As DataTable
 
-    Public About0 As String
+    Public AboutText As String
 
     ''' <summary>
     ''' Tooltip to show on chart.

@@ -3,7 +3,7 @@ Public Class FormOverlays
     ''' <summary>
     ''' The analysis chosen with OK, or Nothing when OK is pressed with no analysis selected.
     ''' </summary>
-    Public LoadAlanisys As Analysis
+    Public LoadedAnalysis As Analysis
 
     ''' <summary>
     ''' Lists the analyses that "Save results as..." saved in Settings.PathSave, by name.
@@ -17,9 +17,9 @@ Public Class FormOverlays
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         If lbOverlays.SelectedIndex < 0 Then
-            LoadAlanisys = Nothing
+            LoadedAnalysis = Nothing
         Else
-            LoadAlanisys = Analysis.LoadSaveFile(Settings.PathSave, lbOverlays.SelectedItem.ToString, True)
+            LoadedAnalysis = Analysis.LoadSaveFile(Settings.PathSave, lbOverlays.SelectedItem.ToString, True)
         End If
     End Sub
 

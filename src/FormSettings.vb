@@ -8,7 +8,7 @@ Public Class FormSettings
     ''' is reported, and the dialog still closes. Closing, unlike hiding, gives Mono the cue to enable
     ''' the main window again.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
             Form1.sett.Save()
         Catch ex As Exception

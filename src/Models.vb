@@ -59,9 +59,9 @@ Module Models
     End Function
 
     Public Sub Init(ByRef delMenuClick As EventHandler)
-        Dim Models As ModelTree = New ModelTree(PathModels)
+        Dim Tree As ModelTree = New ModelTree(PathModels)
 
-        Models.MakeTree()
+        Tree.MakeTree()
         MenuClickEventHandler = delMenuClick
         Menu = New System.Windows.Forms.ContextMenu
 
@@ -75,7 +75,7 @@ Module Models
         Menu.MenuItems.Add(AllMenu)
         ' GetMenuItems covers only models inside categories, so root-level models are added to
         ' AllMenu here.
-        For Each ModelItem As ModelTreeItem In Models.GetRoot.Models
+        For Each ModelItem As ModelTreeItem In Tree.GetRoot.Models
             Dim ItemAll As New System.Windows.Forms.MenuItem(ModelItem.Name)
             ItemAll.Tag = ModelItem.Id
             AddHandler ItemAll.Click, MenuClickEventHandler
@@ -83,7 +83,7 @@ Module Models
 
         Next
         '
-        For Each CatItem As CategoryTreeItem In Models.GetRoot.Categories
+        For Each CatItem As CategoryTreeItem In Tree.GetRoot.Categories
             ' Top-level categories with no model stay visible but disabled.
             If CatItem.HasModel Then
                 Menu.MenuItems.Add(CatItem.Name, GetMenuItems(CatItem))
@@ -95,7 +95,7 @@ Module Models
         Next
 
         ' Root-level models come after all categories in the menu.
-        For Each ModelItem As ModelTreeItem In Models.GetRoot.Models
+        For Each ModelItem As ModelTreeItem In Tree.GetRoot.Models
             Dim ItemFM As New System.Windows.Forms.MenuItem(ModelItem.Name)
             ItemFM.Tag = ModelItem.Id
             AddHandler ItemFM.Click, MenuClickEventHandler

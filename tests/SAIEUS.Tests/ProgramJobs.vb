@@ -436,7 +436,7 @@ Public Class ProgramJobs
     <Fact>
     Public Sub L1_AboutShowsTheProgramsTitleAndVersion()
         Dim Messages As List(Of String) = Run(Sub() Main.About1.PerformClick(), CloseIt)
-        Assert.StartsWith(Run(Function() Main.About0), Messages.Single())
+        Assert.StartsWith(Run(Function() Main.AboutText), Messages.Single())
         Assert.Contains(GetType(Form1).Assembly.GetName().Version.ToString(), Messages.Single())
         ' Both panes of the INFO tab tell about the program.
         Assert.Contains("Steps", Run(Function() Main.RichTextBox1.Text))
