@@ -25,10 +25,10 @@ Partial Public Class Form1
         End If
 
         ' The maximum is reapplied to all four charts after the scale change.
-        Chart31.ChartAreas(0).AxisX.Maximum = Convert.ToDouble(PlotsXMax.Value)
-        Chart32.ChartAreas(0).AxisX.Maximum = Convert.ToDouble(PlotsXMax.Value)
-        Chart33.ChartAreas(0).AxisX.Maximum = Convert.ToDouble(PlotsXMax.Value)
-        Chart34.ChartAreas(0).AxisX.Maximum = Convert.ToDouble(PlotsXMax.Value)
+        Chart31.ChartAreas(0).AxisX.Maximum = PlotsXMax.Value
+        Chart32.ChartAreas(0).AxisX.Maximum = PlotsXMax.Value
+        Chart33.ChartAreas(0).AxisX.Maximum = PlotsXMax.Value
+        Chart34.ChartAreas(0).AxisX.Maximum = PlotsXMax.Value
     End Sub
 
     Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click

@@ -125,7 +125,7 @@ Partial Public Class Form1
         If SFD_PDF.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim file As String = SFD_PDF.FileName
             ' A missing logo file throws here, outside the Try that only covers saving.
-            Dim logo As XImage = DirectCast(XImage.FromFile(Settings.MainPath & "\logomicro.png"), PdfSharp.Drawing.XImage)
+            Dim logo As XImage = XImage.FromFile(Settings.MainPath & "\logomicro.png")
             Dim logo_rect As New XRect
             Dim doc As New PdfDocument
 

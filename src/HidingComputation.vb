@@ -55,8 +55,8 @@ Module HidingComputation
             ansr(k - 1, 2) = hfc(k)
         Next
         analysis.Res1 = GetDataTableFromMatrix(ansr)
-        ReDim ansr(CInt(lp_(1)) - 1, 1)
-        For k = 1 To CInt(lp_(1))
+        ReDim ansr(lp_(1) - 1, 1)
+        For k = 1 To lp_(1)
             ansr(k - 1, 0) = ep(k)
             ansr(k - 1, 1) = vf(k)
         Next
