@@ -1,4 +1,3 @@
-Imports PdfSharp.Drawing
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -15,8 +14,6 @@ Partial Public Class Form1
         B_ana.EC1 = EC1.Value
         B_ana.EC2 = EC2.Value
         B_ana.EC11 = EC11.Value
-
-        Dim Font0 As New XFont("Microsoft Sans Serif", 10, XFontStyle.Regular)
 
         ' Results reach the screen only when Run returns True. Otherwise the labels, charts, grids
         ' and menu items keep whatever the previous successful run left.

@@ -249,8 +249,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ChartFullScreen(sender As Object, e As EventArgs) Handles ChartCMFullScreen.Click
-        Dim TeXFigureTemplate As String
-        Dim PythonFigureTemplate As String
         Dim bmp As Bitmap
         Dim OriginalChartParent As Object
         Dim ThisChart As Chart
@@ -274,10 +272,7 @@ Partial Public Class Form1
             FormZoom.WindowState = FormWindowState.Maximized
         End If
 
-        'this generates bmp and python templates, if not needed get rid of them
         OriginalChartParent = ThisChart.Parent
-        PythonFigureTemplate = String.Empty
-        TeXFigureTemplate = String.Empty
 
         'also scales axis sizes
         ThisChart.ChartAreas(0).AxisX.Title = GetChartDesc(ThisChart.Name, ChartDescProperty.AxisXTitle)
@@ -433,9 +428,7 @@ Partial Public Class Form1
                 'Isotherm 3.578727e-05: Ar87 77.3K Src:Data1.ISO
                 Try
                     fnIdx = ClipboardLines(1).IndexOf(":")  ' IndexOf indexoutofbounds
-                    If fnIdx >= 0 Then
-                        fnIdx = fnIdx
-                    Else
+                    If fnIdx < 0 Then
                         fnIdx = ClipboardLines(1).Length
                     End If
                     B_ana.UserFileName = ClipboardLines(1).Substring(0, fnIdx)

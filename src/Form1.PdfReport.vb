@@ -26,8 +26,7 @@ Partial Public Class Form1
         PanTemp.Width = width
         PanTemp.Height = height
 
-        Dim bmpTemp As Bitmap = Nothing
-        bmpTemp = New Bitmap(PanTemp.Width, PanTemp.Height)
+        Dim bmpTemp As New Bitmap(PanTemp.Width, PanTemp.Height)
         ' PDFsharp sizes the image from this resolution. 1200 px at 150 dpi is 8 in, or 576 pt,
         ' which nearly fills the width of an A4 page (about 595 pt). 600 px gives 288 pt, half a
         ' page.

@@ -174,7 +174,7 @@ Friend Module Utils
 
                 For i As Integer = 0 To len
                     Select Case text.Chars(i)
-                        Case Chr(9)
+                        Case vbTab
                             If (MostProbableFld = Nothing) Then
                                 MostProbableFld = text.Chars(i)
                             End If
@@ -225,10 +225,8 @@ Friend Module Utils
             ci.NumberFormat.NumberDecimalSeparator = aOptions.NumberDecimalSeparator
             ci.NumberFormat.NumberGroupSeparator = aOptions.NumberGroupSeparator
 
-            Dim rows As Integer = 0
             For Each lineText As String In strArr
                 Line = lineText
-                rows = rows + 1
                 If (String.IsNullOrEmpty(lineText)) Then
                     Continue For
                 End If
@@ -246,10 +244,8 @@ Friend Module Utils
                     Next
                 End If
                 Dim j As Integer = 0
-                Dim cols = 0
                 For Each s In lineText.Split(aOptions.FieldSeparator.ToCharArray)
                     key = s
-                    cols = cols + 1
                     arr(j) = Convert.ToDouble(s, ci)
                     j = j + 1
                 Next
