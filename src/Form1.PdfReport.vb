@@ -7,9 +7,6 @@ Imports System.Drawing.Printing
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " "
-#End Region
-
 #Region "Error Bars"
 
 #End Region

@@ -11,7 +11,7 @@
 
 Module Mod_Saieus_NLDFT
 
-#Region " Public Variables... 7"
+#Region "Public Variables"
 
     Public nsp, rsp, ms, ms1, msi, nwf, nns As Integer
     Public hsp, ec1, ec11, ec2, ypx, dvs_1, g2_1, peak_1, ep_max As Double
