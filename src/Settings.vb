@@ -1,14 +1,14 @@
 ''' <summary>
-''' Holds one separator choice; g is the text to insert and Desc is what a list shows.
+''' Holds one separator choice; Value is the text to insert and Desc is what a list shows.
 ''' </summary>
 Public Class Separator
     Public Name As String
-    Public g As String
+    Public Value As String
     Public Desc As String
 
     Public Sub New(ByVal aName As String, ByVal aSeparator As String, ByVal aDesc As String)
         Name = aName
-        g = aSeparator
+        Value = aSeparator
         Desc = aDesc
     End Sub
 
